@@ -76,7 +76,7 @@ Public Class Altitude_Collection
             xmlw.Close()
 
         Catch ex As Exception
-            Throw New ApplicationException("Can't Save Altitude File.")
+            Throw New ApplicationException("Can't Save Altitude File.", ex)
         End Try
     End Sub
 
@@ -108,7 +108,7 @@ Public Class Altitude_Collection
             RaiseEvent AltitudeChanged(Me, New EventArgs)
 
         Catch ex As Exception
-            Throw New ApplicationException("Can't Load Altitude File.")
+            Throw New ApplicationException("Can't Load Altitude File.", ex)
         End Try
 
     End Sub

@@ -71,7 +71,7 @@ Public Class TransitionCTRL
 
     Private Function GetUOArtImage(ByVal Index As Integer) As System.Drawing.Bitmap
 
-        Dim TileID As Byte = m_Transition.Item(Index)
+        Dim TileID As Byte = m_Transition.GetHashKey(Index)
 
         Return m_TerrainTable.GetTileImage(TileID)
 
