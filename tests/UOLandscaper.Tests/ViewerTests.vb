@@ -23,6 +23,11 @@ Public Class ViewerTests
         Return List.Items.Cast(Of Object)().Single(Function(i) i.ToString() = Name)
     End Function
 
+    ''' <summary>Each export file's name, with the list that holds its entries.</summary>
+    Private Function ExportedLists() As Dictionary(Of String, ListBox)
+        Return New Dictionary(Of String, ListBox) From {{"Terrain", Viewer.Terrain_List}, {"Altitude", Viewer.Altitude_List}}
+    End Function
+
     <Fact> Sub SystemViewerOpensTheViewerInsideTheMainWindow()
         Assert.True(Viewer.Visible)
         Assert.Same(Main, Viewer.MdiParent)
@@ -101,7 +106,7 @@ Public Class ViewerTests
         Press(Viewer.ToolBar1, "Load")
         Press(Viewer.ToolBar1, "ACT")
 
-        For Each Table As KeyValuePair(Of String, ListBox) In {New KeyValuePair(Of String, ListBox)("Terrain", Viewer.Terrain_List), New KeyValuePair(Of String, ListBox)("Altitude", Viewer.Altitude_List)}
+        For Each Table As KeyValuePair(Of String, ListBox) In ExportedLists()
             Dim Bytes As Byte() = File.ReadAllBytes("Data/Photoshop/" & Table.Key & ".ACT")
             Assert.Equal(768, Bytes.Length)
             Dim Expected(767) As Byte
@@ -119,7 +124,7 @@ Public Class ViewerTests
         Press(Viewer.ToolBar1, "Load")
         Press(Viewer.ToolBar1, "ACO")
 
-        For Each Table As KeyValuePair(Of String, ListBox) In {New KeyValuePair(Of String, ListBox)("Terrain", Viewer.Terrain_List), New KeyValuePair(Of String, ListBox)("Altitude", Viewer.Altitude_List)}
+        For Each Table As KeyValuePair(Of String, ListBox) In ExportedLists()
             Dim Entries As Object() = Table.Value.Items.Cast(Of Object)().OrderBy(Function(e) e.Key).ToArray()
             Dim Reader As New BinaryReader(New MemoryStream(File.ReadAllBytes("Data/Photoshop/" & Table.Key & ".ACO")))
             Dim Word As Func(Of Integer) = Function() Reader.ReadByte() * 256 + Reader.ReadByte()
