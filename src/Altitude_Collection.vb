@@ -138,10 +138,10 @@ Public Class Altitude_Collection
     End Sub
 
     Public Sub SaveACO()
-        ' Convert.ToByte throws OverflowException above 255 entries. Total counts every entry
-        ' while the loops write only keys 0 to 255, so the header matches the records only when
-        ' every key is in that range.
-        Dim Total As Byte = Convert.ToByte(m_AltitudeList.Count)
+        ' The count is a 16-bit word, so a full palette of 256 entries fits. Total counts every
+        ' entry while the loops write only keys 0 to 255, so the header matches the records only
+        ' when every key is in that range.
+        Dim Total As UShort = Convert.ToUInt16(m_AltitudeList.Count)
 
         Dim ACOFile As String = String.Format("{0}/Data/Photoshop/Altitude.ACO", Directory.GetCurrentDirectory)
         Dim oFSs As New FileStream(ACOFile, FileMode.Create)
@@ -156,9 +156,9 @@ Public Class Altitude_Collection
         oWriter.Write(b)
 
         ' Write Total
-        b = 0
+        b = Total >> 8
         oWriter.Write(b)
-        b = Total
+        b = Total And &HFF
         oWriter.Write(b)
 
         Dim i As Integer
@@ -182,9 +182,9 @@ Public Class Altitude_Collection
         oWriter.Write(b)
 
         ' Write Total
-        b = 0
+        b = Total >> 8
         oWriter.Write(b)
-        b = Total
+        b = Total And &HFF
         oWriter.Write(b)
 
         Dim j As Integer

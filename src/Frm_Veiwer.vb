@@ -124,7 +124,7 @@ Public Class Frm_Veiwer
                 Catch e1 As Exception
                     With e1
                         MainForm.Add_ActionLog(.Message, True)
-                        MainForm.Add_ActionLog(.InnerException.Message, True)
+                        If Not .InnerException Is Nothing Then MainForm.Add_ActionLog(.InnerException.Message, True)
                     End With
                     MainForm.ErrorStatus.Text = e1.Message
                 End Try
@@ -139,7 +139,7 @@ Public Class Frm_Veiwer
                 Catch e2 As Exception
                     With e2
                         MainForm.Add_ActionLog(.Message, True)
-                        MainForm.Add_ActionLog(.InnerException.Message, True)
+                        If Not .InnerException Is Nothing Then MainForm.Add_ActionLog(.InnerException.Message, True)
                     End With
                     MainForm.ErrorStatus.Text = e2.Message
                 End Try
@@ -153,7 +153,7 @@ Public Class Frm_Veiwer
                 Catch e3 As Exception
                     With e3
                         MainForm.Add_ActionLog(.Message, True)
-                        MainForm.Add_ActionLog(.InnerException.Message, True)
+                        If Not .InnerException Is Nothing Then MainForm.Add_ActionLog(.InnerException.Message, True)
                     End With
                     MainForm.ErrorStatus.Text = e3.Message
                 End Try
@@ -166,7 +166,7 @@ Public Class Frm_Veiwer
                 Catch e4 As Exception
                     With e4
                         MainForm.Add_ActionLog(.Message, True)
-                        MainForm.Add_ActionLog(.InnerException.Message, True)
+                        If Not .InnerException Is Nothing Then MainForm.Add_ActionLog(.InnerException.Message, True)
                     End With
                     MainForm.ErrorStatus.Text = e4.Message
                 End Try

@@ -19,7 +19,7 @@ Public Class HashKey
 			Next
 
 		Catch ex As Exception
-
+			Throw New ApplicationException("Can't Read Hash Key.", ex)
 		End Try
 
 	End Sub
@@ -59,6 +59,7 @@ Public Class HashKey
 					Dim iTerrain_Color As Terrain = iTerrain(ctr)
 					Dim sBrush As New Drawing.SolidBrush(iTerrain_Color.Color)
 					.FillRectangle(sBrush, j * 8, i * 8, 7, 7)
+					sBrush.Dispose()
 				Next
 			Next
 		End With

@@ -40,11 +40,10 @@ Public Class HashTile_Collection
     Function RandomTile() As HashTile
         Dim oRandom As New Random()
         Dim itmIndex As Integer
-        ' Random.Next excludes the upper bound, so the index runs from 1 to Count - 1; with 4
-        ' tiles it is 1, 2 or 3, and index 0 is never returned. Fewer than two tiles make this
-        ' throw. A new clock-seeded Random per call can repeat a pick for calls made close
-        ' together.
-        itmIndex = oRandom.Next(1, InnerList.Count)
+        ' Random.Next excludes the upper bound, so the index runs from 0 to Count - 1; an empty
+        ' collection makes this throw. A new clock-seeded Random per call can repeat a pick for
+        ' calls made close together.
+        itmIndex = oRandom.Next(0, InnerList.Count)
         Return CType(InnerList(itmIndex), HashTile)
     End Function
 

@@ -150,9 +150,9 @@ Public Class Terrain_Collection
     End Sub
 
     Public Sub SaveACO()
-        ' Convert.ToByte throws OverflowException above 255 entries. The header matches the
-        ' records only when every key lies in 0 to 255.
-        Dim Total As Byte = Convert.ToByte(Me.m_TerrainList.Count)
+        ' The count is a 16-bit word, so a full palette of 256 entries fits. The header matches
+        ' the records only when every key lies in 0 to 255.
+        Dim Total As UShort = Convert.ToUInt16(Me.m_TerrainList.Count)
 
         Dim ACOFile As String = String.Format("{0}/Data/Photoshop/Terrain.ACO", Directory.GetCurrentDirectory)
         Dim oFSs As New FileStream(ACOFile, FileMode.Create)
@@ -167,9 +167,9 @@ Public Class Terrain_Collection
         oWriter.Write(b)
 
         ' Write Total
-        b = 0
+        b = Total >> 8
         oWriter.Write(b)
-        b = Total
+        b = Total And &HFF
         oWriter.Write(b)
 
         Dim i As Integer
@@ -193,9 +193,9 @@ Public Class Terrain_Collection
         oWriter.Write(b)
 
         ' Write Total
-        b = 0
+        b = Total >> 8
         oWriter.Write(b)
-        b = Total
+        b = Total And &HFF
         oWriter.Write(b)
 
         Dim j As Integer

@@ -104,7 +104,7 @@ System.ComponentModel.Description("A list of map tiles.")> _
 	''' </summary>
 	Sub New(ByVal xmlInfo As XmlElement)
 
-		' A missing or malformed HashKey attribute gives a key with fewer than nine bytes.
+		' A missing or malformed HashKey attribute makes HashKey throw.
 		m_HashKey = New HashKey(xmlInfo.GetAttribute("HashKey"))
 
 		m_MapTiles = New HashTile_Collection(TileTypes.MapTile, xmlInfo)

@@ -12,6 +12,7 @@ Public Class TransitionFileTests
         Assert.Equal({10, 11, 12, 13, 14, 15, 16, 255, 0}, Enumerable.Range(0, 9).Select(Function(i) CInt(Read(i))))
         Assert.Equal("0A0B0C0D0E0F10FF00", Read.HashKey)
         Assert.Equal({"0245 [-2]"}, Read.MapTiles.Cast(Of HashTile)().Select(Function(t) t.ToString()))
+        Assert.Equal("0245 [-2]", Read.Get_Random_MapTile().ToString())
         Assert.Equal({"001A [2]", "001B [0]"}, Read.StaticTiles.Cast(Of HashTile)().Select(Function(t) t.ToString()))
     End Sub
 

@@ -144,6 +144,20 @@ Public Class ViewerTests
         Assert.EndsWith("] Photoshop ACO file created.", LogLines.Last(Function(l) l <> ""))
     End Sub
 
+    <Fact> Sub ExportsThatCannotWriteTheirFileAreLoggedAndShown()
+        Press(Viewer.ToolBar1, "Load")
+        Directory.Move("Data/Photoshop", "Data/Photoshop.away")
+        Try
+            For Each Export As String In {"ACT", "ACO"}
+                Press(Viewer.ToolBar1, Export)
+                Assert.Contains("Terrain." & Export, Main.ErrorStatus.Text)
+                Assert.EndsWith("] " & Main.ErrorStatus.Text, LogLines.Last(Function(l) l <> ""))
+            Next
+        Finally
+            Directory.Move("Data/Photoshop.away", "Data/Photoshop")
+        End Try
+    End Sub
+
     <Fact> Sub ClosingTheViewerIsLogged()
         Viewer.Close()
         Pump()
