@@ -33,27 +33,25 @@ Partial Public Class Frm_Main
         Me.RichTextBox1.SelectionFont = New Font("Arial", 8, FontStyle.Regular)
         Me.RichTextBox1.AppendText(String.Format("Date:{0}" + vbNewLine, Now.ToString("dd/MMM/yyyy hh:mm tt")))
         Me.RichTextBox1.AppendText("---------------------------------------------------------" + vbNewLine)
-        Dim Librarys() As System.Reflection.Assembly = AppDomain.CurrentDomain.GetAssemblies()
-        For Each Libr As System.Reflection.Assembly In Librarys
+        Dim Assemblies() As System.Reflection.Assembly = AppDomain.CurrentDomain.GetAssemblies()
+        For Each Assm As System.Reflection.Assembly In Assemblies
             ' Only the assembly that has an entry point, the executable, is listed. Its references
             ' come from its metadata, so they show the versions it was built against, not what is
             ' loaded.
-            If Libr.EntryPoint IsNot Nothing Then
-                Dim Start As String = Libr.EntryPoint.DeclaringType.Name
-                Dim AssmName As System.Reflection.AssemblyName = Libr.GetName()
+            If Assm.EntryPoint IsNot Nothing Then
+                Dim AssmName As System.Reflection.AssemblyName = Assm.GetName()
 
                 Me.RichTextBox1.SelectionFont = New Font("Arial", 8, FontStyle.Regular)
                 Me.RichTextBox1.AppendText(String.Format("{0} version:{1}" + vbNewLine, AssmName.Name, AssmName.Version.ToString))
-                AssmName = Nothing
 
-                Dim RefAssmNames As System.Reflection.AssemblyName() = Libr.GetReferencedAssemblies()
+                Dim RefAssmNames As System.Reflection.AssemblyName() = Assm.GetReferencedAssemblies()
                 For Each RefAssmName As System.Reflection.AssemblyName In RefAssmNames
                     With RefAssmName
                         Me.RichTextBox1.AppendText(String.Format("{0} version:{1}" + vbNewLine, .Name, .Version.ToString))
                     End With
                 Next RefAssmName
             End If
-        Next Libr
+        Next Assm
         Me.RichTextBox1.SelectionFont = New Font("Arial", 8, FontStyle.Regular)
         Me.RichTextBox1.AppendText("---------------------------------------------------------" + vbNewLine)
 
