@@ -91,13 +91,13 @@ Public Class Altitude_Collection
             ' Load the XML into the ArrayLists
             m_AltitudeList.Clear()
 
-            Dim AltitudeList As XmlElement
-            Dim Altitude_Info As XmlElement
+            Dim xmlAltitudes As XmlElement
+            Dim xmlAltitude As XmlElement
             Dim Altitude As Altitude
 
-            For Each AltitudeList In xmlDoc.SelectNodes("Altitudes")
-                For Each Altitude_Info In AltitudeList.SelectNodes("Altitude")
-                    Altitude = New Altitude(Altitude_Info)
+            For Each xmlAltitudes In xmlDoc.SelectNodes("Altitudes")
+                For Each xmlAltitude In xmlAltitudes.SelectNodes("Altitude")
+                    Altitude = New Altitude(xmlAltitude)
                     ' A duplicate key makes Add throw; the list is then left partly loaded and
                     ' AltitudeChanged is not raised.
                     m_AltitudeList.Add(Altitude.Key, Altitude)

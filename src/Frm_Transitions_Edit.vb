@@ -10,14 +10,14 @@ Partial Public Class Frm_Transitions_Edit
     End Sub
 
 #Region " Transitions "
-    Private WithEvents iTransition As Transition_Collection
+    Private WithEvents iTransitions As Transition_Collection
 
     Private iTerrainTable As New Terrain_Collection
 
 #End Region
 
     Private Sub Frm_Transitions_Edit_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        iTransition = New Transition_Collection("Data\Transitions\Wild\Cave Entrance\Cave Entrance -- Grass.xml")
+        iTransitions = New Transition_Collection("Data\Transitions\Wild\Cave Entrance\Cave Entrance -- Grass.xml")
         TransitionName.Text = "Cave Entrance -- Grass"
         iTerrainTable.Load()
 
@@ -27,15 +27,15 @@ Partial Public Class Frm_Transitions_Edit
         ' Changing ImageSize discards stored images, so set 23 by 23 here, before any Add; this
         ' overrides the designer's 16 by 16.
         TransitionTileImage.ImageSize = New Size(23, 23)
-        Dim ihImage As Transition
-        For Each ihImage In iTransition.TransitionList.Values
-            TransitionTileImage.Images.Add(ihImage.ImageIcon(iTerrainTable))
+        Dim oTransition As Transition
+        For Each oTransition In iTransitions.TransitionList.Values
+            TransitionTileImage.Images.Add(oTransition.ImageIcon(iTerrainTable))
             ' The new icon is last, so Count - 1 is its index for both normal and selected states;
             ' sorting the tree keeps each node's own index.
             Dim iIndex As Integer = TransitionTileImage.Images.Count - 1
-            Dim Tmp As New TreeNode(ihImage.HashKey, iIndex, iIndex)
-            Tmp.Tag = ihImage
-            TransitionTreeView.Nodes.Add(Tmp)
+            Dim TransitionNode As New TreeNode(oTransition.HashKey, iIndex, iIndex)
+            TransitionNode.Tag = oTransition
+            TransitionTreeView.Nodes.Add(TransitionNode)
         Next
     End Sub
 
@@ -48,7 +48,7 @@ Partial Public Class Frm_Transitions_Edit
         TransitionCTRL1.TerrainTable.Load()
     End Sub
 
-    Private Sub iTransition_Transition_CollectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles iTransition.Transition_CollectionChanged
+    Private Sub iTransitions_Transition_CollectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles iTransitions.Transition_CollectionChanged
 
     End Sub
 End Class

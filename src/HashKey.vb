@@ -55,9 +55,9 @@ Public Class HashKey
 				Dim j As Byte
 				For j = 0 To 2
 					' Key bytes are row-major, so j + i*3 maps the centre cell (1,1) to index 4.
-					Dim ctr As Byte = _KeyArray(j + i * 3)
-					Dim iTerrain_Color As Terrain = iTerrain(ctr)
-					Dim sBrush As New Drawing.SolidBrush(iTerrain_Color.Color)
+					Dim TerrainKey As Byte = _KeyArray(j + i * 3)
+					Dim CellTerrain As Terrain = iTerrain(TerrainKey)
+					Dim sBrush As New Drawing.SolidBrush(CellTerrain.Color)
 					.FillRectangle(sBrush, j * 8, i * 8, 7, 7)
 					sBrush.Dispose()
 				Next

@@ -71,9 +71,9 @@ Public Class TransitionCTRL
 
     Private Function GetUOArtImage(ByVal Index As Integer) As System.Drawing.Bitmap
 
-        Dim TileID As Byte = m_Transition.GetHashKey(Index)
+        Dim TerrainKey As Byte = m_Transition.GetHashKey(Index)
 
-        Return m_TerrainTable.GetTileImage(TileID)
+        Return m_TerrainTable.GetTileImage(TerrainKey)
 
     End Function
 
