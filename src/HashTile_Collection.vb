@@ -76,7 +76,7 @@ Public Class HashTile_Collection
     End Sub
 #End Region
 
-#Region " Construstors - HashTile_Collection "
+#Region " Constructors - HashTile_Collection "
     Public Sub New(ByVal TileType As TileTypes)
         Me._TileType = TileType
     End Sub
